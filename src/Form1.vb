@@ -685,7 +685,7 @@ Public Class Form1
     End Sub
 
     Private Sub Radio_Merged_VSM_MouseHover() Handles Radio_Merged_VSM.MouseHover
-        TextBox_Help.Text = "JPBooks_Vanilla + morrowindJPbooks です。" + vbCrLf _
+        TextBox_Help.Text = "JPBooks_Vanilla+SI + morrowindJPbooks です。" + vbCrLf _
         + "Oblivion 1.2, Vanilla+SI環境での使用を推奨します。"
     End Sub
     Private Sub Radio_Merged_VSM_MouseLeave() Handles Radio_Merged_VSM.MouseLeave
