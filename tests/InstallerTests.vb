@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 ' Each test drives the real Form1 (and Dialog1) as the program does, against stand-ins.
 Public Class InstallerTests
     Private Const sTitle As String = "JPBooks Installer (1.0.0.0)  あなたの環境："
