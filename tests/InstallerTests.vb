@@ -127,8 +127,6 @@ Public Class InstallerTests
 
     <Fact>
     Public Sub Help_ShowsTheHoveredControlsText_AndTheDefaultAfter()
-        RunFolder()
-        Install("1.2.0416", True)
         Using f As Form1 = Opened()
             Dim sDefault As String = f.TextBox_Help.Text
             Dim raise = Sub(sName As String) GetType(Control).GetMethod(sName, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.Button_Exit, {EventArgs.Empty})
@@ -141,7 +139,6 @@ Public Class InstallerTests
 
     <Fact>
     Public Sub VersionDialog_ShowsTheVersionAndAnImage_AndItsButtonClosesIt()
-        RunFolder()
         Using f As Form1 = Opened()
             Dim dialog As Dialog1 = Nothing
             Dim sVersion As String = Nothing

@@ -13,6 +13,5 @@ Module Program
         Else
             IO.File.WriteAllText(sDir + "Data\DLCShiveringIsles.esp", "placeholder Shivering Isles plugin of the stand-in install")
         End If
-        Console.WriteLine("stand-in install recorded at " + sDir)
     End Sub
 End Module
