@@ -182,6 +182,17 @@ Public Class Form1
             Dim sMsgInstallList As String = Nothing
             Dim sMsgAll As String = Nothing
 
+            ' Cleared first, so that a selection cancelled earlier is not installed with this one.
+            bFlagInstallJPBooksV = False
+            bFlagInstallJPBooksVS = False
+            bFlagInstallJPBooksOb11 = False
+            bFlagInstallMw = False
+            bFlagInstallMwL = False
+            bFlagInstallMwOb11 = False
+            bFlagInstallMergedVM = False
+            bFlagInstallMergedVML = False
+            bFlagInstallMergedVSM = False
+            bFlagInstallMergedVSML = False
 
             ' A radio counts only if it is both checked and enabled. Choosing a Merged variant
             ' disables the single-file radios without unchecking them, so a check left on a

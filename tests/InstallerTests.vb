@@ -43,10 +43,14 @@ Public Class InstallerTests
         RunFolder()
         Dim sDir As String = Install("1.2.0416", True)
         Using f As Form1 = Opened()
+            ' A choice cancelled at the prompt is not installed with the next one.
+            f.Radio_JPBooksV.Checked = True
+            Assert.Equal("Notice: インストールをキャンセルしました。", Answering(Sub() f.Button_Install.PerformClick(), DialogResult.No, DialogResult.OK)(1))
             f.Radio_JPBooksVS.Checked = True
             Dim shown As List(Of String) = Answering(Sub() f.Button_Install.PerformClick(), DialogResult.Yes)
             Assert.Equal({"Install: 以下のファイルをインストールする事を選択しています。実行しますか？" + vbCrLf + vbCrLf + "JPBooks_Vanilla+SI.esp" + vbCrLf}, shown)
             Assert.True(IO.File.Exists(sDir + "Data\JPBooks_Vanilla+SI.esp"))
+            Assert.False(IO.File.Exists(sDir + "Data\JPBooks_Vanilla.esp"))
             Assert.Equal(Color.Blue, f.Radio_JPBooksVS.ForeColor)
         End Using
     End Sub
