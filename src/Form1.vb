@@ -261,7 +261,8 @@ Public Class Form1
             End If
 
             ' Mismatch warnings. The 1.1 branch warns about 1.2 files, and the 1.2 branch warns
-            ' about 1.1 files. The SI requirement is checked only on the 1.2 branch.
+            ' about 1.1 files. The SI requirement is checked only on the 1.2 branch, and only when
+            ' the 1.1 warning was not declined.
             If (iFlagObVer = 1) Then 'Oblivion1.1なのに...
                 If (iCountOb12 > 0) Then
                     sMsgResult = MsgBox("あなたの環境は Oblivion 1.1 ですが、 Oblivion 1.2 環境用のファイルを選択しています。ゲームプレイに問題が出る可能性が有ります。無視してインストールしますか？", MsgBoxStyle.YesNo, "Warning")
@@ -289,7 +290,7 @@ Public Class Form1
                     iFlagA = 1
                 End If
 
-                If ((Not bFlagSI) And (iCountSI > 0)) Then 'SI入ってないのにSI必須ファイルを選択...
+                If ((Not bFlagSI) And (iCountSI > 0) And (iFlagA = 1)) Then 'SI入ってないのにSI必須ファイルを選択...
                     sMsgResult = MsgBox("あなたの環境には SI (Shivering Isles) が導入されていませんが、SI必須のファイルを選択しています。ゲームプレイに問題が出る可能性が有ります。無視してインストールしますか？", MsgBoxStyle.YesNo, "Warning")
                     If sMsgResult = MsgBoxResult.Yes Then
                         iFlagA = 1
