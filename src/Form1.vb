@@ -851,9 +851,9 @@ Public Class Form1
         'get from Manual("..\" があっても無くても対応)
         If (sPathOblivionExeManual IsNot Nothing) Then
             ' Strips the file name and keeps the trailing backslash. For example,
-            ' C:\Games\Oblivion\Oblivion.exe gives C:\Games\Oblivion\. The match is case-sensitive
+            ' C:\Games\Oblivion\Oblivion.exe gives C:\Games\Oblivion\. The match ignores case
             ' and removes every occurrence in the path.
-            Dim sPathTmp As String = System.Text.RegularExpressions.Regex.Replace(sPathOblivionExeManual, "Oblivion\.exe", "")
+            Dim sPathTmp As String = System.Text.RegularExpressions.Regex.Replace(sPathOblivionExeManual, "Oblivion\.exe", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
             sPathOblivionDirManual = sPathTmp
             sPathSIespManual = sPathTmp + "Data\DLCShiveringIsles.esp"
             sPathVanillaEsmManual = sPathOblivionDirManual + "Data\Oblivion.esm"
