@@ -42,7 +42,7 @@ Public Class Dialog1
         System.Diagnostics.Process.Start("http://modwiki.example/")
     End Sub
 
-    Private Sub Button1_Click( _
+    Private Sub Button_OK_Click( _
                 ByVal sender As System.Object, _
                 ByVal e As System.EventArgs) Handles Button_OK.Click
 
