@@ -853,9 +853,8 @@ Public Class Form1
             ' Strips the file name and keeps the trailing backslash. For example,
             ' C:\Games\Oblivion\Oblivion.exe gives C:\Games\Oblivion\. The match ignores case
             ' and removes every occurrence in the path.
-            Dim sPathTmp As String = System.Text.RegularExpressions.Regex.Replace(sPathOblivionExeManual, "Oblivion\.exe", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
-            sPathOblivionDirManual = sPathTmp
-            sPathSIespManual = sPathTmp + "Data\DLCShiveringIsles.esp"
+            sPathOblivionDirManual = System.Text.RegularExpressions.Regex.Replace(sPathOblivionExeManual, "Oblivion\.exe", "", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            sPathSIespManual = sPathOblivionDirManual + "Data\DLCShiveringIsles.esp"
             sPathVanillaEsmManual = sPathOblivionDirManual + "Data\Oblivion.esm"
 
             ' Runs only after a file was picked with Button_Path; until then iFlagManual stays 0.
